@@ -572,7 +572,7 @@ Public Class ThreeNHalf
         Dim strConj = ""
         If sPlanets.Trim.Length > 0 Then
             Dim arr = sPlanets.Split(",")
-            For Each str In arr
+            For Each str As String In arr
                 strConj = GetPlanetConj(str) & "," & strConj
             Next
         End If
@@ -583,7 +583,7 @@ Public Class ThreeNHalf
         Dim strConj = ""
         If sPlanets.Trim.Length > 0 Then
             Dim arr = sPlanets.Split(",")
-            For Each str In arr
+            For Each str As String In arr
                 strConj = GetPlanetAspect(str) & "," & strConj
             Next
         End If
