@@ -1,0 +1,3 @@
+Public Class Dasha
+
+End Class

@@ -1,0 +1,3 @@
+Public Class chart
+
+End Class
