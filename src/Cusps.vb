@@ -22,7 +22,7 @@ Public Class Cusps
 
         Dim strItemDetails As String = String.Empty
 
-        Dim fn = pth + "\CuspsSignificators.txt"
+        Dim fn = System.IO.Path.Combine(pth, "CuspsSignificators.txt")
         Dim strdata As String
         Dim cntr As Integer = 0
 
@@ -224,7 +224,7 @@ Public Class Cusps
 
         Dim strItemDetails As String = String.Empty
 
-        Dim fn = pth + "\CuspsSignificators.txt"
+        Dim fn = System.IO.Path.Combine(pth, "CuspsSignificators.txt")
         Dim strdata As String
         Dim cntr As Integer = 0
 

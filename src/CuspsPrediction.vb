@@ -21,7 +21,7 @@ Public Class CuspsPrediction
         dgCusps.DataSource = FrmMain.dtCusps
         Dim fName As String = My.Application.Info.DirectoryPath
         Dim cuspDescriptionFile As String = String.Empty
-        fName = fName + "\CuspsSignificators.txt"
+        fName = System.IO.Path.Combine(fName, "CuspsSignificators.txt")
 
         If (File.Exists(fName)) Then
             Dim objReader As StreamReader
