@@ -65,6 +65,13 @@ Partial Class FrmMain
         Me.dgSignificatorNeg = New System.Windows.Forms.DataGridView()
         Me.chk6Fold = New System.Windows.Forms.CheckBox()
         Me.chkCSLIn = New System.Windows.Forms.CheckBox()
+        Me.btnPasteFile = New System.Windows.Forms.Button()
+        Me.btnCusp = New System.Windows.Forms.Button()
+        Me.btnCuspPrediction = New System.Windows.Forms.Button()
+        Me.btn3Nhalf = New System.Windows.Forms.Button()
+        Me.btnPrediction = New System.Windows.Forms.Button()
+        Me.btnDasha = New System.Windows.Forms.Button()
+        Me.btnExport = New System.Windows.Forms.Button()
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DataGridView2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DataGridView3, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -371,9 +378,8 @@ Partial Class FrmMain
         Me.btnChkPromise.Name = "btnChkPromise"
         Me.btnChkPromise.Size = New System.Drawing.Size(79, 29)
         Me.btnChkPromise.TabIndex = 54
-        Me.btnChkPromise.Text = "Prediction"
+        Me.btnChkPromise.Text = "Check Promise"
         Me.btnChkPromise.UseVisualStyleBackColor = True
-        Me.btnChkPromise.Visible = False
         '
         'btnTiming
         '
@@ -506,11 +512,81 @@ Partial Class FrmMain
         Me.chkCSLIn.UseVisualStyleBackColor = True
         Me.chkCSLIn.Visible = False
         '
+        'btnPasteFile
+        '
+        Me.btnPasteFile.Location = New System.Drawing.Point(1108, 106)
+        Me.btnPasteFile.Name = "btnPasteFile"
+        Me.btnPasteFile.Size = New System.Drawing.Size(79, 29)
+        Me.btnPasteFile.TabIndex = 67
+        Me.btnPasteFile.Text = "Paste File"
+        Me.btnPasteFile.UseVisualStyleBackColor = True
+        '
+        'btnCusp
+        '
+        Me.btnCusp.Location = New System.Drawing.Point(1108, 141)
+        Me.btnCusp.Name = "btnCusp"
+        Me.btnCusp.Size = New System.Drawing.Size(79, 29)
+        Me.btnCusp.TabIndex = 68
+        Me.btnCusp.Text = "Cusps"
+        Me.btnCusp.UseVisualStyleBackColor = True
+        '
+        'btnCuspPrediction
+        '
+        Me.btnCuspPrediction.Location = New System.Drawing.Point(1108, 176)
+        Me.btnCuspPrediction.Name = "btnCuspPrediction"
+        Me.btnCuspPrediction.Size = New System.Drawing.Size(79, 29)
+        Me.btnCuspPrediction.TabIndex = 69
+        Me.btnCuspPrediction.Text = "Cusp Prediction"
+        Me.btnCuspPrediction.UseVisualStyleBackColor = True
+        '
+        'btn3Nhalf
+        '
+        Me.btn3Nhalf.Location = New System.Drawing.Point(1108, 211)
+        Me.btn3Nhalf.Name = "btn3Nhalf"
+        Me.btn3Nhalf.Size = New System.Drawing.Size(79, 29)
+        Me.btn3Nhalf.TabIndex = 70
+        Me.btn3Nhalf.Text = "3 N Half"
+        Me.btn3Nhalf.UseVisualStyleBackColor = True
+        '
+        'btnPrediction
+        '
+        Me.btnPrediction.Location = New System.Drawing.Point(1108, 246)
+        Me.btnPrediction.Name = "btnPrediction"
+        Me.btnPrediction.Size = New System.Drawing.Size(79, 29)
+        Me.btnPrediction.TabIndex = 71
+        Me.btnPrediction.Text = "Prediction"
+        Me.btnPrediction.UseVisualStyleBackColor = True
+        '
+        'btnDasha
+        '
+        Me.btnDasha.Location = New System.Drawing.Point(1108, 281)
+        Me.btnDasha.Name = "btnDasha"
+        Me.btnDasha.Size = New System.Drawing.Size(79, 29)
+        Me.btnDasha.TabIndex = 72
+        Me.btnDasha.Text = "Dasha"
+        Me.btnDasha.UseVisualStyleBackColor = True
+        '
+        'btnExport
+        '
+        Me.btnExport.Location = New System.Drawing.Point(1108, 316)
+        Me.btnExport.Name = "btnExport"
+        Me.btnExport.Size = New System.Drawing.Size(79, 29)
+        Me.btnExport.TabIndex = 73
+        Me.btnExport.Text = "Export"
+        Me.btnExport.UseVisualStyleBackColor = True
+        '
         'FrmMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1284, 661)
+        Me.Controls.Add(Me.btnExport)
+        Me.Controls.Add(Me.btnDasha)
+        Me.Controls.Add(Me.btnPrediction)
+        Me.Controls.Add(Me.btn3Nhalf)
+        Me.Controls.Add(Me.btnCuspPrediction)
+        Me.Controls.Add(Me.btnCusp)
+        Me.Controls.Add(Me.btnPasteFile)
         Me.Controls.Add(Me.chkCSLIn)
         Me.Controls.Add(Me.chk6Fold)
         Me.Controls.Add(Me.dgSignificatorNeg)
@@ -612,4 +688,11 @@ Partial Class FrmMain
     Friend WithEvents dgSignificatorNeg As DataGridView
     Friend WithEvents chk6Fold As CheckBox
     Friend WithEvents chkCSLIn As CheckBox
+    Friend WithEvents btnPasteFile As Button
+    Friend WithEvents btnCusp As Button
+    Friend WithEvents btnCuspPrediction As Button
+    Friend WithEvents btn3Nhalf As Button
+    Friend WithEvents btnPrediction As Button
+    Friend WithEvents btnDasha As Button
+    Friend WithEvents btnExport As Button
 End Class

@@ -257,7 +257,7 @@ Public Class FrmMain
         Return sSigns(iSNo - 1)
     End Function
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnExport.Click
         Dim myConvertor As ExcelConvertor
 
         myConvertor = New ExcelConvertor
@@ -1629,15 +1629,15 @@ Public Class FrmMain
         Return Regex.Match(StringToCheck, "[0-9]").Index
     End Function
 
-    Private Sub btnDasha_Click(sender As Object, e As EventArgs)
+    Private Sub btnDasha_Click(sender As Object, e As EventArgs) Handles btnDasha.Click
         Dasha.Show()
     End Sub
 
-    Private Sub btnCusp_Click(sender As Object, e As EventArgs)
+    Private Sub btnCusp_Click(sender As Object, e As EventArgs) Handles btnCusp.Click
         Cusps.Show()
     End Sub
 
-    Private Sub btnPasteFile_Click(sender As Object, e As EventArgs)
+    Private Sub btnPasteFile_Click(sender As Object, e As EventArgs) Handles btnPasteFile.Click
         frmData.Show()
     End Sub
 
@@ -1653,15 +1653,15 @@ Public Class FrmMain
     Private Sub btnPrashna_Click(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub btn3Nhalf_Click(sender As Object, e As EventArgs)
+    Private Sub btn3Nhalf_Click(sender As Object, e As EventArgs) Handles btn3Nhalf.Click
         ThreeNHalf.Show()
     End Sub
 
-    Private Sub btnPrediction_Click(sender As Object, e As EventArgs)
+    Private Sub btnPrediction_Click(sender As Object, e As EventArgs) Handles btnPrediction.Click
         Prediction.Show()
     End Sub
 
-    Private Sub btnChkPromise_Click(sender As Object, e As EventArgs)
+    Private Sub btnChkPromise_Click(sender As Object, e As EventArgs) Handles btnChkPromise.Click
         frmCheckPromise.Show()
     End Sub
 
@@ -1669,7 +1669,7 @@ Public Class FrmMain
 
     End Sub
 
-    Private Sub btnCuspPrediction_Click(sender As Object, e As EventArgs)
+    Private Sub btnCuspPrediction_Click(sender As Object, e As EventArgs) Handles btnCuspPrediction.Click
         CuspsPrediction.Show()
     End Sub
 
