@@ -1848,7 +1848,7 @@ Public Class FrmMain
     End Function
 
     Private Sub btnTiming_Click(sender As Object, e As EventArgs) Handles btnTiming.Click
-        For iRow = 1 To dtSignfi.Rows.Count - 1
+        For iRow = 0 To dtSignfi.Rows.Count - 1
             ' Column 0 is the cusp number, so scanning starts at 1.
             For iCol = 1 To dtSignfi.Columns.Count - 1
                 If dtSignfi.Rows(iRow)(iCol).ToString.Length > 0 Then
