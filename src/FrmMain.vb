@@ -767,6 +767,12 @@ Public Class FrmMain
         dtMain.Columns.Add("Bad")
         dtMain.Columns.Add("Total")
 
+        For Each dt As DataTable In dsHouses.Tables
+            For Each dr As DataRow In dt.Rows
+                dtMain.Rows.Add(dr.ItemArray)(0) = dt.TableName & " " & dr(0).ToString
+            Next
+        Next
+
     End Sub
 
     Private Function ChangePath(sPath As String, sExtra As String) As String

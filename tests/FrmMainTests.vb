@@ -72,7 +72,7 @@ Public Class FrmMainTests
         Assert.Contains("<p>Ra: 6,6,4,4,11,12,12,8,6,9,8,8,8,6</p>", st)
         Assert.Contains("<p>Ke: 12,12,8,8,12,12,8,6,9</p>", st)
         Dim cusps = IO.File.ReadAllText(cuspsDoc)
-        Assert.Contains("<tr><th>Cusp</th><th>Planet</th>", cusps)
+        Assert.Contains("<tr><td>Cusp 2 Owner</td><td>Sa</td><td>2,1,2</td><td>Ra</td><td>6</td><td>Ke</td><td>12</td><td>4,8,11</td><td>Ma,Su,Me</td>", cusps)
         Assert.DoesNotContain("Ra:", cusps)
     End Sub
 
