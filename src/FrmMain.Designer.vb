@@ -376,7 +376,7 @@ Partial Class FrmMain
         '
         Me.btnChkPromise.Location = New System.Drawing.Point(1108, 71)
         Me.btnChkPromise.Name = "btnChkPromise"
-        Me.btnChkPromise.Size = New System.Drawing.Size(79, 29)
+        Me.btnChkPromise.Size = New System.Drawing.Size(125, 29)
         Me.btnChkPromise.TabIndex = 54
         Me.btnChkPromise.Text = "Check Promise"
         Me.btnChkPromise.UseVisualStyleBackColor = True
@@ -464,7 +464,7 @@ Partial Class FrmMain
         '
         Me.btnRefreshSignificators.Location = New System.Drawing.Point(147, 330)
         Me.btnRefreshSignificators.Name = "btnRefreshSignificators"
-        Me.btnRefreshSignificators.Size = New System.Drawing.Size(71, 23)
+        Me.btnRefreshSignificators.Size = New System.Drawing.Size(79, 29)
         Me.btnRefreshSignificators.TabIndex = 63
         Me.btnRefreshSignificators.Text = "Refresh"
         Me.btnRefreshSignificators.UseVisualStyleBackColor = True
@@ -516,7 +516,7 @@ Partial Class FrmMain
         '
         Me.btnPasteFile.Location = New System.Drawing.Point(1108, 106)
         Me.btnPasteFile.Name = "btnPasteFile"
-        Me.btnPasteFile.Size = New System.Drawing.Size(79, 29)
+        Me.btnPasteFile.Size = New System.Drawing.Size(125, 29)
         Me.btnPasteFile.TabIndex = 67
         Me.btnPasteFile.Text = "Paste File"
         Me.btnPasteFile.UseVisualStyleBackColor = True
@@ -525,7 +525,7 @@ Partial Class FrmMain
         '
         Me.btnCusp.Location = New System.Drawing.Point(1108, 141)
         Me.btnCusp.Name = "btnCusp"
-        Me.btnCusp.Size = New System.Drawing.Size(79, 29)
+        Me.btnCusp.Size = New System.Drawing.Size(125, 29)
         Me.btnCusp.TabIndex = 68
         Me.btnCusp.Text = "Cusps"
         Me.btnCusp.UseVisualStyleBackColor = True
@@ -534,7 +534,7 @@ Partial Class FrmMain
         '
         Me.btnCuspPrediction.Location = New System.Drawing.Point(1108, 176)
         Me.btnCuspPrediction.Name = "btnCuspPrediction"
-        Me.btnCuspPrediction.Size = New System.Drawing.Size(79, 29)
+        Me.btnCuspPrediction.Size = New System.Drawing.Size(125, 29)
         Me.btnCuspPrediction.TabIndex = 69
         Me.btnCuspPrediction.Text = "Cusp Prediction"
         Me.btnCuspPrediction.UseVisualStyleBackColor = True
@@ -543,7 +543,7 @@ Partial Class FrmMain
         '
         Me.btn3Nhalf.Location = New System.Drawing.Point(1108, 211)
         Me.btn3Nhalf.Name = "btn3Nhalf"
-        Me.btn3Nhalf.Size = New System.Drawing.Size(79, 29)
+        Me.btn3Nhalf.Size = New System.Drawing.Size(125, 29)
         Me.btn3Nhalf.TabIndex = 70
         Me.btn3Nhalf.Text = "3 N Half"
         Me.btn3Nhalf.UseVisualStyleBackColor = True
@@ -552,7 +552,7 @@ Partial Class FrmMain
         '
         Me.btnPrediction.Location = New System.Drawing.Point(1108, 246)
         Me.btnPrediction.Name = "btnPrediction"
-        Me.btnPrediction.Size = New System.Drawing.Size(79, 29)
+        Me.btnPrediction.Size = New System.Drawing.Size(125, 29)
         Me.btnPrediction.TabIndex = 71
         Me.btnPrediction.Text = "Prediction"
         Me.btnPrediction.UseVisualStyleBackColor = True
@@ -561,7 +561,7 @@ Partial Class FrmMain
         '
         Me.btnDasha.Location = New System.Drawing.Point(1108, 281)
         Me.btnDasha.Name = "btnDasha"
-        Me.btnDasha.Size = New System.Drawing.Size(79, 29)
+        Me.btnDasha.Size = New System.Drawing.Size(125, 29)
         Me.btnDasha.TabIndex = 72
         Me.btnDasha.Text = "Dasha"
         Me.btnDasha.UseVisualStyleBackColor = True
@@ -570,7 +570,7 @@ Partial Class FrmMain
         '
         Me.btnExport.Location = New System.Drawing.Point(1108, 316)
         Me.btnExport.Name = "btnExport"
-        Me.btnExport.Size = New System.Drawing.Size(79, 29)
+        Me.btnExport.Size = New System.Drawing.Size(125, 29)
         Me.btnExport.TabIndex = 73
         Me.btnExport.Text = "Export"
         Me.btnExport.UseVisualStyleBackColor = True
