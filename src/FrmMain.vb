@@ -53,7 +53,7 @@ Public Class FrmMain
     Public dtSignfi As New DataTable
 
     Private Sub btnLoadFile_Click(sender As Object, e As EventArgs) Handles btnLoadFile.Click
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         TextBox1.Text = OpenFileDialog1.FileName
 
         LoadDataFromFile()
@@ -358,6 +358,7 @@ Public Class FrmMain
     End Sub
 
     Private Sub getSignificators()
+        If dsHouses Is Nothing Then Exit Sub
         dtSignfi = New DataTable
         dtSignfi.Columns.Add("Cusp")
         dtSignfi.Columns.Add("Occ")
@@ -365,15 +366,15 @@ Public Class FrmMain
         dtSignfi.Columns.Add("Own")
         dtSignfi.Columns.Add("OwnStar")
         ' OccSub and OwnSub exist only when chk6Fold is checked, and CalculateSignificators writes
-        ' column 6 only under the same check, so the two must stay in step.
+        ' columns 5 and 6 only under the same check, so the two must stay in step.
         If chk6Fold.Checked Then
             dtSignfi.Columns.Add("OccSub")
             dtSignfi.Columns.Add("OwnSub")
         End If
         For i = 0 To chkLstCSL.Items.Count - 1
             If chkLstCSL.GetItemChecked(i) Then
-                ' Item i is cusp i + 1, which is dsHouses.Tables(i), so a file must be loaded
-                ' first.
+                ' Item i is cusp i + 1, which is dsHouses.Tables(i); before a file is loaded
+                ' there is none, and the check above leaves the grids as they are.
                 CalculateSignificators(i + 1, dsHouses.Tables(i), dtSignfi)
             End If
         Next
@@ -452,9 +453,10 @@ Public Class FrmMain
         If chk6Fold.Checked Then
             For Each drTemp In dt.Rows
                 If drTemp(0) = "Occupant" Then
-                    sbSub += addCommaInLast((drTemp(1)))
+                    sbSub += addCommaInLast((GetPlanetsInSub(CType(drTemp(1), String))))
                 End If
             Next
+            drow(5) = sbSub
             drow(6) = GetPlanetsInSub(temp)
         End If
 
@@ -844,8 +846,8 @@ Public Class FrmMain
             For i = 0 To arr.Length - 1
                 If arr(i).Trim.Length > 0 Then
                     dtHouse.Rows.Add(dtHouse.NewRow)
-                    dtHouse.Rows(i + 1)(0) = "Occupant"
-                    dtHouse.Rows(i + 1)(1) = arr(i)
+                    dtHouse.Rows(dtHouse.Rows.Count - 1)(0) = "Occupant"
+                    dtHouse.Rows(dtHouse.Rows.Count - 1)(1) = arr(i)
                 End If
             Next
         End If
@@ -1195,6 +1197,7 @@ Public Class FrmMain
                     iCntPl += 1
                 End If
             Loop
+            objReader.Close()
         Else
             MsgBox("File Does Not Exist")
         End If
@@ -1854,6 +1857,7 @@ Public Class FrmMain
     End Function
 
     Private Sub btnTiming_Click(sender As Object, e As EventArgs) Handles btnTiming.Click
+        Array.Clear(_Plnaets_Present, 0, _Plnaets_Present.Length)
         For iRow = 0 To dtSignfi.Rows.Count - 1
             ' Column 0 is the cusp number, so scanning starts at 1.
             For iCol = 1 To dtSignfi.Columns.Count - 1

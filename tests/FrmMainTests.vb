@@ -12,6 +12,39 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
+    Public Sub BlankEntryInAHousePlanetListIsSkipped()
+        Dim chart = IO.Path.Combine(IO.Path.GetTempPath(), "st-blank.txt")
+        IO.File.WriteAllText(chart, IO.File.ReadAllText(ChartPath).Replace("00"" Ju,Ke", "00"" Ju, Ne, Ke"))
+
+        Dim main = LoadChart(chart)
+
+        Assert.Equal({"Ju", "Ke"}, main.dsHouses.Tables(11).Select("[Cusp 12]='Occupant'").Select(Function(r) CStr(r(1)).Trim()))
+    End Sub
+
+    <Fact>
+    Public Sub BeforeALoadEventsAndACancelledLoadChangeNothing()
+        Dim main = DefaultForm(Of ST.FrmMain)()
+        main.Show()
+        Ctl(Of ComboBox)(main, "ddlMatter").SelectedItem = "Marriage"
+        Assert.Equal({"2", "7", "11"}, Ctl(Of CheckedListBox)(main, "chkLstCSL").CheckedItems.Cast(Of String))
+
+        Dim seen As New List(Of String)
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                           seen.Add(f.GetType().Name)
+                                           CType(If(f.CancelButton, f.AcceptButton), IButtonControl).PerformClick()
+                                       Next
+                                   End Sub
+            timer.Start()
+            Ctl(Of Button)(main, "btnLoadFile").PerformClick()
+        End Using
+
+        Assert.Single(seen)
+        Assert.Equal("", Ctl(Of TextBox)(main, "TextBox1").Text)
+    End Sub
+
+    <Fact>
     Public Sub MarriageChecksCusps2_7_11AndFillsTheirSignificators()
         Dim main = LoadChart()
         Dim csl = Ctl(Of CheckedListBox)(main, "chkLstCSL")
@@ -99,6 +132,11 @@ Public Class FrmMainTests
 
         CallPrivate(main, "btnTiming_Click", Nothing, EventArgs.Empty)
         Assert.Equal("Mo,Ma,Sa", Ctl(Of TextBox)(main, "txtCommonPlanets").Text)
+        Ctl(Of CheckedListBox)(main, "chkLstCSL").SetItemChecked(10, False)
+        Ctl(Of Button)(main, "btnRefreshSignificators").PerformClick()
+        CallPrivate(main, "btnTiming_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("Mo,Sa", Ctl(Of TextBox)(main, "txtCommonPlanets").Text)
+        Ctl(Of CheckedListBox)(main, "chkLstCSL").SetItemChecked(10, True)
 
         Ctl(Of ComboBox)(main, "ddlMD").SelectedItem = "Sa"
         Ctl(Of ComboBox)(main, "ddlAD").SelectedItem = "Mo"
@@ -108,7 +146,7 @@ Public Class FrmMainTests
         Ctl(Of CheckBox)(main, "chk6Fold").Checked = True
         Ctl(Of CheckedListBox)(main, "chkLstCSLNeg").SetItemChecked(5, True)
         Ctl(Of Button)(main, "btnRefreshSignificators").PerformClick()
-        Assert.Equal({"2|Sa,||Sa|||Mo,", "7|Mo,||Mo|||Ma,", "11|||Ma|||Ra,"}, Rows(Ctl(Of DataGridView)(main, "dgSignificator")))
-        Assert.Equal({"6|Ra,|Sa,Ra,,|Me|Mo,||Ju,"}, Rows(Ctl(Of DataGridView)(main, "dgSignificatorNeg")))
+        Assert.Equal({"2|Sa,||Sa||Mo,,|Mo,", "7|Mo,||Mo||Ma,,|Ma,", "11|||Ma|||Ra,"}, Rows(Ctl(Of DataGridView)(main, "dgSignificator")))
+        Assert.Equal({"6|Ra,|Sa,Ra,,|Me|Mo,|Me,,|Ju,"}, Rows(Ctl(Of DataGridView)(main, "dgSignificatorNeg")))
     End Sub
 End Class
