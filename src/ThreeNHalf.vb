@@ -537,14 +537,11 @@ Public Class ThreeNHalf
         drSignfi(1) = strOccupant
         drSignfi(2) = strOccupantStar
 
-        ' The new row is added after this loop, so the loop reads only rows of cusps added
-        ' earlier.
-        For Each row As Object In dtSignfi.Rows
-            strConjPlan = addCommaInLast(row.Item(1)) + addCommaInLast(row.Item(2)) + addCommaInLast(row.Item(3)) + addCommaInLast(row.Item(4))
-            drSignfi(5) = GetPlanetsConjuntion(strConjPlan)
-            strAspectPlan = addCommaInLast(strConjPlan) + drSignfi(5)
-            drSignfi(6) = GetPlanetsConjuntion(strAspectPlan)
-        Next
+        ' Conj and Asp follow this cusp's own occupants, owner and the planets in their stars.
+        strConjPlan = addCommaInLast(drSignfi(1)) + addCommaInLast(drSignfi(2)) + addCommaInLast(drSignfi(3)) + addCommaInLast(drSignfi(4))
+        drSignfi(5) = GetPlanetsConjuntion(strConjPlan)
+        strAspectPlan = addCommaInLast(strConjPlan) + drSignfi(5)
+        drSignfi(6) = GetPlanetsAspect(strAspectPlan)
 
 
         dtSignfi.Rows.Add(drSignfi)
@@ -700,11 +697,11 @@ Public Class ThreeNHalf
         sText = sText & vbNewLine  ' Line Feed...
 
 
-        strSL_ConjPlan = dtPromise.Rows(4)(2) 'Star lord's conjunction planets
+        strSL_ConjPlan = dtPromise.Rows(4)(1) 'Star lord's conjunction planets
         If Len(strSL_ConjPlan) > 0 Then
-            Dim arConPlan = strSL_ConjPlan.Split(",")
+            Dim arConPlan = strSL_ConjPlan.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)
             For Each strConjPlanet In arConPlan
-                srPlaceOwnOh = GetPlanetPlaced_Owner(strConjPlanet)
+                srPlaceOwnOh = GetPlanetPlaced_Owner(GetPlanetDetails(strConjPlanet))
                 If srPlaceOwnOh.Length > 0 Then
                     ssl_NAME = srPlaceOwnOh(0)
                     ssl_PlacedOh = srPlaceOwnOh(1)
@@ -716,7 +713,7 @@ Public Class ThreeNHalf
 
                 sText += strSSL_NAME & " is in conjuntion with " & strConjPlanet & "." & vbNewLine
                 sText += strConjPlanet & " is placed in " & ssl_PlacedOh & " house"
-                If Len(strSSL_OwnedOh) > 0 Then
+                If Len(ssl_OwnedOh) > 0 Then
                     sText += " and lord of " & ssl_OwnedOh & " house/s."
                 Else
                     sText += "."
@@ -762,7 +759,7 @@ Public Class ThreeNHalf
 
 
         sText += strSSL_AspectPlan & " is placed in " & ssl_ConjPlan & " house."
-        If Len(strSSL_OwnedOh) > 0 Then
+        If Len(ssl_OwnedOh) > 0 Then
             sText += "and lord of " & ssl_OwnedOh & " house/s."
         Else
             sText += "."
@@ -806,7 +803,7 @@ Public Class ThreeNHalf
             If strT.Contains("[") Then
                 ar = strT.Split("]")
                 If ar.Length > 0 Then
-                    strTemp = ar(0).Replace("[", "")
+                    strTemp = ar(0).Replace("[", "").Replace("+", "")
                 End If
                 arrTemp(0) = Clr(strTemp)
                 If ar.Length > 1 Then

@@ -59,7 +59,7 @@ Public Class RuleTests
         Assert.Equal("2,7", plain(2).Trim())
 
         Dim untenanted = parse(" + [,2,7], (5), 2,7")
-        Assert.EndsWith(",2,7", untenanted(0))
+        Assert.Equal("2,7", untenanted(0))
         Assert.Equal("5", untenanted(1).Trim())
         Assert.Equal("2,7", untenanted(2).Trim())
 

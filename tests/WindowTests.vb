@@ -65,13 +65,16 @@ Public Class WindowTests
         Assert.StartsWith("7 cuspal sub lord is Ve." & vbNewLine, three.sText)
         Assert.Contains("Ve is in star of Su." & vbNewLine & "Su is placed in 8 house and lord of  8 house/s.", three.sText)
         Assert.Equal(three.sText, Ctl(Of TextBox)(DefaultForm(Of ST.Description)(), "txtDescription").Text)
+        Ctl(Of ComboBox)(three, "ddlCSL").SelectedIndex = 8
+        Ctl(Of Button)(three, "btnText").PerformClick()
+        Assert.Contains("Ke is in conjuntion with Ju." & vbNewLine & "Ju is placed in  12 house and lord of  12,3 house/s.", three.sText)
 
         Ctl(Of ComboBox)(three, "ddlCSLAsPlanet").SelectedItem = "Sa"
         Assert.Equal("Sub Lord of CLS|Ke|(12), ", Grid(three, "dgPromise")(6))
 
         Ctl(Of ComboBox)(three, "ddlMatter").SelectedItem = "Marriage"
         Ctl(Of Button)(three, "btnSignificator").PerformClick()
-        Assert.Equal({"2|Sa,||Sa|||", "7|Mo,||Mo||,,,,|,,,,,,,,,", "11|||Ma||,,,,|,,,,,,,,,"}, Grid(three, "dgSignificator"))
+        Assert.Equal({"2|Sa,||Sa||,,,,|,,,,,,Ma,Su,Me,,Ma,Su,Me,", "7|Mo,||Mo||,,,,|,,,,,,,,,", "11|||Ma||,,|,,,,Mo,"}, Grid(three, "dgSignificator"))
     End Sub
 
     <Fact>
