@@ -32,13 +32,14 @@ Public Class Cusps
 
             Do While objReader.Peek() <> -1
                 strdata = objReader.ReadLine() + vbCrLf
-                ' The appended vbCrLf makes the length at least 2, so blank lines are stored too.
-                If strdata.Length.ToString.Trim > 0 Then
+                ' Trim drops the appended vbCrLf, so blank lines are not stored.
+                If strdata.Trim.Length > 0 Then
                     ArrCuspSignificators(cntr) = strdata
                     cntr = cntr + 1
                 End If
 
             Loop
+            objReader.Close()
         Else
             MsgBox("File Does Not Exist..")
 
@@ -235,12 +236,13 @@ Public Class Cusps
                 ' The counter restarts at 0, so new lines overwrite from the start, and slots past
                 ' the new line count keep the values from an earlier read.
                 strdata = objReader.ReadLine() + vbCrLf
-                If strdata.Length.ToString.Trim > 0 Then
+                If strdata.Trim.Length > 0 Then
                     ArrCuspSignificators(cntr) = strdata
                     cntr = cntr + 1
                 End If
 
             Loop
+            objReader.Close()
         Else
             MsgBox("File Does Not Exist..")
         End If

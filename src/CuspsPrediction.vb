@@ -35,11 +35,12 @@ Public Class CuspsPrediction
             Do While objReader.Peek() <> -1
                 ' Each stored line keeps a CR LF ending, so joined entries give one line each.
                 strline = objReader.ReadLine() + vbCr + vbLf
-                If CDbl(strline.Length.ToString.Trim()) > 0 Then
+                If CDbl(strline.Trim().Length) > 0 Then
                     ArrCuspSignificators(count) = strline
                     count = count + 1
                 End If
             Loop
+            objReader.Close()
         Else
             MsgBox("File Does Not Exist..")
         End If
