@@ -10,10 +10,10 @@ Public Class FrmMain
 
     Public _Numbers_Present(11) As Integer
     ''' <summary>
-    ''' Holds one flag per entry of _Plnaets, at the same index.
+    ''' Holds one flag per entry of _Planets, at the same index.
     ''' </summary>
-    Public _Plnaets_Present(8) As Integer
-    Public _Plnaets() As String = {"Su", "Mo", "Ma", "Me", "Ju", "Ve", "Sa", "Ra", "Ke"}
+    Public _Planets_Present(8) As Integer
+    Public _Planets() As String = {"Su", "Mo", "Ma", "Me", "Ju", "Ve", "Sa", "Ra", "Ke"}
 
     ''' <summary>
     ''' Holds up to 131 export lines, blank ones included.
@@ -257,7 +257,7 @@ Public Class FrmMain
         Return sSigns(iSNo - 1)
     End Function
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnExport.Click
+    Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
         Dim myConvertor As ExcelConvertor
 
         myConvertor = New ExcelConvertor
@@ -793,7 +793,7 @@ Public Class FrmMain
         dsHouses = New DataSet("Houses")
         iCnt = 0
         For Each dr As DataRow In dtSTemp.Rows()
-            dr(3) = GeSigntLordName(CType(dr(1), String))
+            dr(3) = GetSignLordName(CType(dr(1), String))
 
             dtHouse1 = New DataTable
             ' ByRef lets PrepareHouseTables swap in the table it builds, named "Cusp n". That new
@@ -911,7 +911,7 @@ Public Class FrmMain
 
     End Function
 
-    Private Function GeSigntLordName(signName As String) As String
+    Private Function GetSignLordName(signName As String) As String
         Dim SignLord As String = String.Empty
 
         If signName = "Ar" Or signName = "Sc" Then
@@ -952,12 +952,12 @@ Public Class FrmMain
         ' "T-Sa". At least one house's planet list must contain Ra. The renaming has to happen
         ' before the loop below strips "T-" to find houses.
         Rows = dtSTemp.Select("Pls like '%Ra%'")
-        SgLord = GeSigntLordName(CType(Rows(0)("Si"), String))
+        SgLord = GetSignLordName(CType(Rows(0)("Si"), String))
         Rows = dtSTMain.Select("Pl='Ra-T'")
         Rows(0)("Pl") = "T-" & SgLord
 
         Rows = dtSTemp.Select("Pls like '%Ke%'")
-        SgLord = GeSigntLordName(CType(Rows(0)("Si"), String))
+        SgLord = GetSignLordName(CType(Rows(0)("Si"), String))
         Rows = dtSTMain.Select("Pl='Ke-T'")
         Rows(0)("Pl") = "T-" & SgLord
 
@@ -1164,15 +1164,15 @@ Public Class FrmMain
 
     Private Function getOnlyValue(Arrstr As String()) As String()
         Dim temp As String = String.Empty
-        Dim zSeed As StringBuilder = New StringBuilder
+        Dim sbValues As StringBuilder = New StringBuilder
         ' Empty tokens from repeated spaces are dropped. The trailing comma leaves an empty last
         ' element, so "Ra  Ju Sa" gives {"Ra","Ju","Sa",""}.
         For i = 0 To Arrstr.Length - 1
             If Arrstr(i).Trim.Length > 0 Then
-                zSeed.Append(Arrstr(i).Trim() + ",")
+                sbValues.Append(Arrstr(i).Trim() + ",")
             End If
         Next
-        temp = zSeed.ToString
+        temp = sbValues.ToString
         Return temp.Split(",")
 
     End Function
@@ -1381,7 +1381,7 @@ Public Class FrmMain
                 ' The text after the last double quote is the planet list, with the tokens Pl, Ur,
                 ' Ne and As removed from it.
                 drow(2) = arr(arr.Length - 1).Trim.Replace("Pl", "").Replace("Ur", "").Replace("Ne", "").Replace("As", "")
-                drow(3) = GeSigntLordName(drow(1))
+                drow(3) = GetSignLordName(drow(1))
                 dtSTemp.Rows.Add(drow)
 
             End If
@@ -1764,13 +1764,12 @@ Public Class FrmMain
         If pl = "Ra" Or pl = "Ke" Then
             drArray = dtPlanetShow.Select("Planet='" & pl & "'")
             If drArray.Length > 0 Then
-                Dim StarLord, SubLord As String
+                Dim StarLord, SignLord As String
                 StarLord = CType(drArray(0)(2), String)
-                ' Column 1 of dtPlanetShow is the sign lord, matching the "Sign Lord" label.
-                SubLord = CType(drArray(0)(1), String)
+                SignLord = CType(drArray(0)(1), String)
 
                 getPromiseRow("", "Star Lord", StarLord)
-                getPromiseRow("", "Sign Lord", SubLord)
+                getPromiseRow("", "Sign Lord", SignLord)
             End If
         End If
     End Sub
@@ -1857,7 +1856,7 @@ Public Class FrmMain
     End Function
 
     Private Sub btnTiming_Click(sender As Object, e As EventArgs) Handles btnTiming.Click
-        Array.Clear(_Plnaets_Present, 0, _Plnaets_Present.Length)
+        Array.Clear(_Planets_Present, 0, _Planets_Present.Length)
         For iRow = 0 To dtSignfi.Rows.Count - 1
             ' Column 0 is the cusp number, so scanning starts at 1.
             For iCol = 1 To dtSignfi.Columns.Count - 1
@@ -1866,11 +1865,11 @@ Public Class FrmMain
 
                     For Each sStr As String In arr
                         If sStr.Trim.Length > 0 Then
-                            For ii As Integer = 0 To _Plnaets.Length - 1
+                            For ii As Integer = 0 To _Planets.Length - 1
                                 ' Whole comma fields are compared, so only the exact codes in
-                                ' _Plnaets count.
-                                If sStr = _Plnaets(ii) Then
-                                    _Plnaets_Present(ii) = 1
+                                ' _Planets count.
+                                If sStr = _Planets(ii) Then
+                                    _Planets_Present(ii) = 1
                                     Exit For
                                 End If
                             Next
@@ -1880,10 +1879,10 @@ Public Class FrmMain
             Next
         Next
         txtCommonPlanets.Text = ""
-        ' The text lists planets in _Plnaets order, not in the order they were found.
-        For i = 0 To _Plnaets_Present.Length - 1
-            If _Plnaets_Present(i) > 0 Then
-                txtCommonPlanets.Text = txtCommonPlanets.Text & "," & _Plnaets(i)
+        ' The text lists planets in _Planets order, not in the order they were found.
+        For i = 0 To _Planets_Present.Length - 1
+            If _Planets_Present(i) > 0 Then
+                txtCommonPlanets.Text = txtCommonPlanets.Text & "," & _Planets(i)
             End If
         Next
         If txtCommonPlanets.Text.Length > 0 Then
