@@ -66,9 +66,9 @@ Public Class Cusps
         Dim dtCusp As DataTable
         Dim index As Integer
         Dim drcsl, drSTLordDetails() As DataRow
-        Dim strPl, strCSLSignId, strCSLStarId, strCSLSubId, strCSLsignifies As String
+        Dim strPl, strCSLSignId, strCSLStarId, strCSLSubId, strCSLAspects As String
         drSTLordDetails = Nothing
-        strCSLSignId = "" : strCSLStarId = "" : strCSLSubId = "" : strCSLsignifies = ""
+        strCSLSignId = "" : strCSLStarId = "" : strCSLSubId = "" : strCSLAspects = ""
         ' Maps house 1..12 to row 0..11 (for example "7" gives row 6). Text that is not a number
         ' throws on conversion.
         index = ddlCSL.Text - 1
@@ -99,10 +99,10 @@ Public Class Cusps
 
         drSTLordDetails = dtpaspects.Select("Pl='" + strPl + "'")
         If drSTLordDetails.Length > 0 Then
-            strCSLsignifies = drSTLordDetails(0)("AspectOnCusp")
-            lblAspects.Text = strCSLsignifies
+            strCSLAspects = drSTLordDetails(0)("AspectOnCusp")
+            lblAspects.Text = strCSLAspects
         End If
-        SetCuspDetails(strCSLSignId, strCSLStarId, strCSLSubId, strCSLsignifies)
+        SetCuspDetails(strCSLSignId, strCSLStarId, strCSLSubId, strCSLAspects)
 
         ' Must run before NewRow, because the rows take their schema from the new table.
         ' Rebuilding it on each click stops co-ruler rows from piling up. This is the form's own
@@ -152,8 +152,8 @@ Public Class Cusps
     Private Sub btnGoPlanet_Click(sender As Object, e As EventArgs) Handles btnGoPlanet.Click
         Dim drSTLordDetails() As DataRow
         drSTLordDetails = Nothing
-        Dim strCSLSignId, strCSLStarId, strCSLSubId, strCSLsignifies As String
-        strCSLSignId = "" : strCSLStarId = "" : strCSLSubId = "" : strCSLsignifies = ""
+        Dim strCSLSignId, strCSLStarId, strCSLSubId, strCSLAspects As String
+        strCSLSignId = "" : strCSLStarId = "" : strCSLSubId = "" : strCSLAspects = ""
 
         FrmMain.dtCusps.Copy()
         Dim dtSTlord = FrmMain.dtSTMain.Copy
@@ -178,10 +178,10 @@ Public Class Cusps
 
         drSTLordDetails = dtpaspects.Select("Pl='" + ddlPlanet.Text + "'")
         If drSTLordDetails.Length > 0 Then
-            strCSLsignifies = drSTLordDetails(0)("AspectOnCusp")
-            lblAspects.Text = strCSLsignifies
+            strCSLAspects = drSTLordDetails(0)("AspectOnCusp")
+            lblAspects.Text = strCSLAspects
         End If
-        SetCuspDetails(strCSLSignId, strCSLStarId, strCSLSubId, strCSLsignifies)
+        SetCuspDetails(strCSLSignId, strCSLStarId, strCSLSubId, strCSLAspects)
     End Sub
 
     ''' <summary>

@@ -16,7 +16,7 @@ Public Class CuspsPrediction
         dtCuspsDesc.Columns.Add("Description")
     End Sub
 
-    Private Sub Cusps_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub CuspsPrediction_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Binds the main window's table itself, so grid edits change that shared table.
         dgCusps.DataSource = FrmMain.dtCusps
         Dim fName As String = My.Application.Info.DirectoryPath

@@ -112,7 +112,7 @@ Public Class ThreeNHalf
     ''' list A.
     ''' </summary>
     Private Sub CalculateConjunction(dtPlanetRashi As DataTable)
-        Dim iHouseInc As Integer = 0
+        Dim iDegree As Integer = 0
         Dim strPlanetName = ""
         ' Adding a column that already exists throws, so this runs only once per copy.
         dtPlanetRashi.Columns.Add("Conj")
@@ -121,17 +121,17 @@ Public Class ThreeNHalf
                 If Not (row.Item(1) = "La" Or row1.Item(1) = "La") Then
                     If Not row.Item(1) = row1.Item(1) Then
                         If row.Item(2) = row1.Item(2) Then
-                            iHouseInc = row.Item(3) - row1.Item(3)
-                            If iHouseInc < 0 Then
-                                iHouseInc = iHouseInc * -1
+                            iDegree = row.Item(3) - row1.Item(3)
+                            If iDegree < 0 Then
+                                iDegree = iDegree * -1
                             End If
                             If row.Item(1) = "Ra" Or row.Item(1) = "Ke" Then
                                 ' Each name is followed by a comma, so the result ends with a
                                 ' comma, such as "Ma,Ve,".
                                 strPlanetName += row1.Item(1) + ","
-                            ElseIf (row.Item(1) = "Su" Or row.Item(1) = "Mo") And iHouseInc < 9 Then
+                            ElseIf (row.Item(1) = "Su" Or row.Item(1) = "Mo") And iDegree < 9 Then
                                 strPlanetName += row1.Item(1) + ","
-                            ElseIf iHouseInc < 7 Then
+                            ElseIf iDegree < 7 Then
                                 strPlanetName += row1.Item(1) + ","
                             End If
                         End If
@@ -285,7 +285,7 @@ Public Class ThreeNHalf
     Private Sub CalculatePromise(sCLS As String)
         Dim dtROws() As DataRow = Nothing
         Dim drPromise As DataRow = Nothing
-        Dim strCSL_SignLord = ""
+        Dim strCSL_StarLord = ""
         Dim strCSL_SubLord = ""
         Dim strConjPlanet = ""
 
@@ -310,9 +310,7 @@ Public Class ThreeNHalf
             dtPromise.Rows.Add(drPromise)
             dtROws = dtPlanet.Select("Planet='" & sCLS & "'")
             If dtROws.Length > 0 Then
-                ' Column 2 of dtPlanet is StL, so this variable holds the CSL's star lord despite
-                ' its name.
-                strCSL_SignLord = dtROws(0)(2)
+                strCSL_StarLord = dtROws(0)(2)
                 strCSL_SubLord = dtROws(0)(3)
             End If
 
@@ -322,13 +320,13 @@ Public Class ThreeNHalf
 
             drPromise = dtPromise.NewRow()
             drPromise(0) = "Star Lord of CLS" ' Star Lord
-            drPromise(1) = strCSL_SignLord ' Star Lord
-            drPromise(2) = GetPlanetDetails(strCSL_SignLord) ' Star Lord detail
+            drPromise(1) = strCSL_StarLord ' Star Lord
+            drPromise(2) = GetPlanetDetails(strCSL_StarLord) ' Star Lord detail
             dtPromise.Rows.Add(drPromise)
 
             drPromise = dtPromise.NewRow()
             drPromise(0) = "Conj." ' Conjunctions
-            drPromise(1) = GetPlanetConj(strCSL_SignLord) ' Conjunctions
+            drPromise(1) = GetPlanetConj(strCSL_StarLord) ' Conjunctions
             Dim arrConjPlan = CStr(drPromise(1)).Split(",")
             For Each strPlanet In arrConjPlan
                 strConjPlanet += strPlanet & " - " & GetPlanetDetails(strPlanet) & "; "
@@ -348,7 +346,7 @@ Public Class ThreeNHalf
     ''' "Ve/Mo". btnText_Click splits on that "/".
     ''' </summary>
     Private Sub ThirdStep(sCLS_SubLord As String)
-        Dim strTenanted_SignLord = ""
+        Dim strTenanted_StarLord = ""
         Dim strCSL_SubLord = sCLS_SubLord
         Dim strCSL_SubLord_Detail = sCLS_SubLord
         Dim strConjPlanet As String = ""
@@ -372,11 +370,11 @@ Public Class ThreeNHalf
             If Not GetPlanetTenanted(sCLS_SubLord) Then ' If TENANTED
                 dtROws = dtPlanet.Select("Planet='" & sCLS_SubLord & "'")
                 If dtROws.Length > 0 Then
-                    strTenanted_SignLord = dtROws(0)(2)
-                    strCSL_SubLord_Detail = strTenanted_SignLord
+                    strTenanted_StarLord = dtROws(0)(2)
+                    strCSL_SubLord_Detail = strTenanted_StarLord
                     ' The detail variable now names the star lord, so the conjunction and aspect
                     ' rows below follow that planet as well.
-                    strCSL_SubLord = sCLS_SubLord & "/" & strTenanted_SignLord
+                    strCSL_SubLord = sCLS_SubLord & "/" & strTenanted_StarLord
                 End If
             End If
         End If
@@ -452,15 +450,15 @@ Public Class ThreeNHalf
     Private Function GetPlanetDetails(sPlanetName As String) As String
         Dim dtROws() As DataRow = Nothing
         Dim strUntented = ""
-        Dim strRetro = ""
+        Dim strPlacedOwner = ""
         dtROws = dtFinal.Select("Planet='" & sPlanetName & "'")
         If dtROws.Length > 0 Then
             ' The columns hold text, so the flag is parsed from "True" or "False".
             If Boolean.Parse(dtROws(0)(2)) Then
                 strUntented = " + [" & dtROws(0)(3) & "], "
             End If
-            strRetro = "(" & dtROws(0)(4) & "), " & dtROws(0)(5)
-            Return strUntented & strRetro
+            strPlacedOwner = "(" & dtROws(0)(4) & "), " & dtROws(0)(5)
+            Return strUntented & strPlacedOwner
         Else
             Return ""
         End If
@@ -620,14 +618,14 @@ Public Class ThreeNHalf
         Dim strSSL_NAME = ""
         Dim strSSL_PlacedOh = ""
         Dim strSSL_OwnedOh = ""
-        Dim strSSL_ConjPlan = ""
-        Dim strSL_AspectPlan = ""
-        Dim arSL_AspectPlan(9) As String
+        Dim ssl_Details = ""
+        Dim strSL_Untenanted = ""
+        Dim arSubLord(9) As String
 
-        Dim ssl_NAME = ""
+        Dim ssl_Untenanted = ""
         Dim ssl_PlacedOh = ""
         Dim ssl_OwnedOh = ""
-        Dim ssl_ConjPlan = ""
+        Dim ssl_SubPlacedOh = ""
         Dim strSSL_AspectPlan = ""
         Dim arSSL_AspectPlan(9) As String
 
@@ -647,7 +645,7 @@ Public Class ThreeNHalf
         ' detail string.
         srPlaceOwnOh = GetPlanetPlaced_Owner(strSL_PlacedOh)
         If srPlaceOwnOh.Length > 0 Then
-            strSL_AspectPlan = srPlaceOwnOh(0)
+            strSL_Untenanted = srPlaceOwnOh(0)
             strSL_PlacedOh = srPlaceOwnOh(1)
             If srPlaceOwnOh.Length > 1 Then
                 strSL_OwnedOh = srPlaceOwnOh(2)
@@ -657,8 +655,8 @@ Public Class ThreeNHalf
         sText = strCSL & " cuspal sub lord is " & strSL_NAME & "."
         sText += vbNewLine
 
-        If Len(strSL_AspectPlan) > 0 Then
-            sText += "It is untented and gives results of " & strSL_AspectPlan & " house/s."
+        If Len(strSL_Untenanted) > 0 Then
+            sText += "It is untented and gives results of " & strSL_Untenanted & " house/s."
             sText += vbNewLine
         End If
         sText += "It is placed in " & strSL_PlacedOh & " house"
@@ -703,7 +701,7 @@ Public Class ThreeNHalf
             For Each strConjPlanet In arConPlan
                 srPlaceOwnOh = GetPlanetPlaced_Owner(GetPlanetDetails(strConjPlanet))
                 If srPlaceOwnOh.Length > 0 Then
-                    ssl_NAME = srPlaceOwnOh(0)
+                    ssl_Untenanted = srPlaceOwnOh(0)
                     ssl_PlacedOh = srPlaceOwnOh(1)
                     If srPlaceOwnOh.Length > 1 Then
                         ssl_OwnedOh = srPlaceOwnOh(2)
@@ -725,40 +723,40 @@ Public Class ThreeNHalf
 
         ' Row 6 holds the sub lord, or "Sub/Star" when its star lord stands in for it.
         strSSL_AspectPlan = dtPromise.Rows(6)(1) 'Sub lord of CSL
-        strSSL_ConjPlan = dtPromise.Rows(6)(2) 'Sub lord of CSL detail
+        ssl_Details = dtPromise.Rows(6)(2) 'Sub lord of CSL detail
 
         If Len(strSSL_AspectPlan) > 0 Then
             If strSSL_AspectPlan.Split("/").Length > 1 Then
-                arSL_AspectPlan(3) = strSSL_AspectPlan.Split("/")(0)
+                arSubLord(3) = strSSL_AspectPlan.Split("/")(0)
                 strSSL_AspectPlan = strSSL_AspectPlan.Split("/")(1)
                 bIsStarLord = True
             End If
         End If
 
-        srPlaceOwnOh = GetPlanetPlaced_Owner(strSSL_ConjPlan)
+        srPlaceOwnOh = GetPlanetPlaced_Owner(ssl_Details)
         If srPlaceOwnOh.Length > 0 Then
-            ssl_NAME = srPlaceOwnOh(0)
-            ssl_ConjPlan = srPlaceOwnOh(1)
+            ssl_Untenanted = srPlaceOwnOh(0)
+            ssl_SubPlacedOh = srPlaceOwnOh(1)
             If srPlaceOwnOh.Length > 1 Then
                 ssl_OwnedOh = srPlaceOwnOh(2)
             End If
 
         End If
         If bIsStarLord Then
-            sText += strSL_NAME & " is in sub of " & arSL_AspectPlan(3) & ". but it is tented so star lord " & strSSL_AspectPlan &
+            sText += strSL_NAME & " is in sub of " & arSubLord(3) & ". but it is tented so star lord " & strSSL_AspectPlan &
                          " gives result."
             sText += vbNewLine
         Else
             sText += strSL_NAME & " is in sub of " & strSSL_AspectPlan & "."
             sText += vbNewLine
         End If
-        If Len(ssl_NAME) > 0 Then
-            sText += "It is untented and gives results of " & ssl_NAME & " house/s."
+        If Len(ssl_Untenanted) > 0 Then
+            sText += "It is untented and gives results of " & ssl_Untenanted & " house/s."
             sText += vbNewLine
         End If
 
 
-        sText += strSSL_AspectPlan & " is placed in " & ssl_ConjPlan & " house."
+        sText += strSSL_AspectPlan & " is placed in " & ssl_SubPlacedOh & " house."
         If Len(ssl_OwnedOh) > 0 Then
             sText += "and lord of " & ssl_OwnedOh & " house/s."
         Else
