@@ -20,8 +20,6 @@ Public Class Cusps
         Dim pth As String
         pth = My.Application.Info.DirectoryPath
 
-        Dim strItemDetails As String = String.Empty
-
         Dim fn = System.IO.Path.Combine(pth, "CuspsSignificators.txt")
         Dim strdata As String
         Dim cntr As Integer = 0
@@ -74,7 +72,6 @@ Public Class Cusps
         index = ddlCSL.Text - 1
         dtCusp = FrmMain.dtCusps.Copy
         Dim dtSTlord = FrmMain.dtSTMain.Copy
-        Dim dtLookup = FrmMain.dtLookUp
         drcsl = dtCusp.Rows(index)
         ' Column 3 of the cusp row is the planet looked up as the cusp sub lord.
         strPl = drcsl(3).ToString
@@ -155,9 +152,7 @@ Public Class Cusps
         Dim strCSLSignId, strCSLStarId, strCSLSubId, strCSLAspects As String
         strCSLSignId = "" : strCSLStarId = "" : strCSLSubId = "" : strCSLAspects = ""
 
-        FrmMain.dtCusps.Copy()
         Dim dtSTlord = FrmMain.dtSTMain.Copy
-        Dim dtLookup = FrmMain.dtLookUp
 
         drSTLordDetails = dtSTlord.Select("Pl='" + ddlPlanet.Text + "'")
 
@@ -222,8 +217,6 @@ Public Class Cusps
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
         Dim pth As String
         pth = My.Application.Info.DirectoryPath
-
-        Dim strItemDetails As String = String.Empty
 
         Dim fn = System.IO.Path.Combine(pth, "CuspsSignificators.txt")
         Dim strdata As String

@@ -20,7 +20,6 @@ Public Class CuspsPrediction
         ' Binds the main window's table itself, so grid edits change that shared table.
         dgCusps.DataSource = FrmMain.dtCusps
         Dim fName As String = My.Application.Info.DirectoryPath
-        Dim cuspDescriptionFile As String = String.Empty
         fName = System.IO.Path.Combine(fName, "CuspsSignificators.txt")
 
         If (File.Exists(fName)) Then
@@ -35,7 +34,7 @@ Public Class CuspsPrediction
             Do While objReader.Peek() <> -1
                 ' Each stored line keeps a CR LF ending, so joined entries give one line each.
                 strline = objReader.ReadLine() + vbCr + vbLf
-                If CDbl(strline.Trim().Length) > 0 Then
+                If strline.Trim().Length > 0 Then
                     ArrCuspSignificators(count) = strline
                     count = count + 1
                 End If
@@ -68,19 +67,16 @@ Public Class CuspsPrediction
 
     Private Sub btnGo_Click(sender As Object, e As EventArgs)
 
-        ' Copies let the Select lookups below work without touching the main window's tables;
-        ' dtLookup is not copied.
+        ' Copies let the Select lookups below work without touching the main window's tables.
         Dim dtCusp As DataTable = FrmMain.dtCusps.Copy
         Dim dtSTMain As DataTable = FrmMain.dtSTMain.Copy
-        Dim dtLookup As DataTable = FrmMain.dtLookUp
 
         ' Only the first cusp row is used; its column 3 is the key matched against the Pl column
         ' of dtSTMain and dtPlanet.
         Dim drCusp As DataRow = dtCusp.Rows(0)
-        Dim drLup As DataRow() = Nothing
 
-        Dim sSign As String = drCusp(3).ToString()
-        Dim drSTMain As DataRow() = dtSTMain.Select("Pl='" + sSign + "'")
+        Dim sPl As String = drCusp(3).ToString()
+        Dim drSTMain As DataRow() = dtSTMain.Select("Pl='" + sPl + "'")
 
         Dim sRuler As String = ""
         Dim sSecRuler As String = ""
@@ -88,11 +84,10 @@ Public Class CuspsPrediction
         Dim sAspect As String = ""
 
         If drSTMain.Length > 0 Then
-            Dim subLord As String = drSTMain(0)(1)
             sRuler = drSTMain(0)(0) + " " + drSTMain(0)(1)
         End If
 
-        drSTMain = FrmMain.dtPlanet.Copy.Select("Pl='" + sSign + "'")
+        drSTMain = FrmMain.dtPlanet.Copy.Select("Pl='" + sPl + "'")
         If drSTMain.Length > 0 Then
             sAspect = drSTMain(0)("AspectOnCusp")
         End If

@@ -200,7 +200,7 @@ Public Class FrmMain
         drArray = dtCusps.Select("Sub='" & sPlanetName & "'")
         If drArray.Length > 0 Then
 
-            For i = 0 To CType(drArray.Length, Integer) - 1
+            For i = 0 To drArray.Length - 1
                 ' Ordinal suffixes are stripped, so "7th" becomes "7". Each value is prefixed with
                 ' a comma, so the result starts with one, e.g. ",1,7".
                 sCLSs = sCLSs + "," + drArray(i)(0).ToString.Replace("st", "").Replace("nd", "").Replace("rd", "").Replace("th", "")
@@ -218,7 +218,7 @@ Public Class FrmMain
         drArray = dtCusps.Select("Star='" & sPlanetName & "'")
         If drArray.Length > 0 Then
 
-            For i = 0 To CType(drArray.Length, Integer) - 1
+            For i = 0 To drArray.Length - 1
                 sCLSs = sCLSs + "," + drArray(i)(0).ToString.Replace("st", "").Replace("nd", "").Replace("rd", "").Replace("th", "")
             Next i
             Return sCLSs
@@ -443,8 +443,8 @@ Public Class FrmMain
 
         For Each drTemp In dt.Rows
             If drTemp(0) = "Occupant" Then
-                sbOccp += addCommaInLast((drTemp(1)))
-                sbStar += addCommaInLast((GetPlanetsInStar(CType(drTemp(1), String))))
+                sbOccp += addCommaInLast(drTemp(1))
+                sbStar += addCommaInLast(GetPlanetsInStar(CType(drTemp(1), String)))
             End If
 
         Next
@@ -453,7 +453,7 @@ Public Class FrmMain
         If chk6Fold.Checked Then
             For Each drTemp In dt.Rows
                 If drTemp(0) = "Occupant" Then
-                    sbSub += addCommaInLast((GetPlanetsInSub(CType(drTemp(1), String))))
+                    sbSub += addCommaInLast(GetPlanetsInSub(CType(drTemp(1), String)))
                 End If
             Next
             drow(5) = sbSub
@@ -1565,7 +1565,6 @@ Public Class FrmMain
         If sPlName = "Sa" Then
             GetSignNameFromPlanet = "Cp,Aq"
         End If
-        GetSignNameFromPlanet = GetSignNameFromPlanet
 
     End Function
     Private Function GetSignNo(dr() As DataRow) As String
@@ -1724,8 +1723,6 @@ Public Class FrmMain
         End Try
 
         If Not IsNothing(dtPromise) Then
-
-            Dim iCSL = ddlCSL.SelectedIndex
 
             ' Step 1 is the CSL, step 2 its star lord and step 3 its sub lord, each with placement
             ' and ownership taken from dtFinal.

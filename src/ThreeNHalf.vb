@@ -302,7 +302,6 @@ Public Class ThreeNHalf
             drPromise = dtPromise.NewRow()
             drPromise(0) = "Step - 1" ' Step header
             dtPromise.Rows.Add(drPromise)
-            Dim iIndex As Int32 = ddlCSL.SelectedIndex
             drPromise = dtPromise.NewRow()
             drPromise(0) = "CLS" ' Cupsal planet
             drPromise(1) = sCLS ' Cupsal planet
@@ -627,7 +626,6 @@ Public Class ThreeNHalf
         Dim ssl_OwnedOh = ""
         Dim ssl_SubPlacedOh = ""
         Dim strSSL_AspectPlan = ""
-        Dim arSSL_AspectPlan(9) As String
 
         Dim srPlaceOwnOh() As String = New String(3) {}
 
